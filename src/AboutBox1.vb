@@ -1,0 +1,7 @@
+Public Class AboutBox1
+
+    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ProductNameLabel.Text = My.Application.Info.ProductName
+        VersionLabel.Text = "Version " & My.Application.Info.Version.ToString
+    End Sub
+End Class
