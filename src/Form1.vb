@@ -13,25 +13,25 @@ Public Class Form1
     Private Sub RemoveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveButton.Click
         Try
             If IO.Directory.Exists(FilePath & "\$SystemUpdate\") Then
-                For Each FilesToRemove As String In IO.Directory.GetFiles(FilePath & "\$SystemUpdate\")
+                For Each FilesToRemove As String In IO.Directory.GetFiles(FilePath & "\$SystemUpdate\", "*", IO.SearchOption.AllDirectories)
                     ' File.Delete refuses read-only files, so the flag is cleared first.
                     My.Computer.FileSystem.GetFileInfo(FilesToRemove).IsReadOnly = False
                     IO.File.Delete(FilesToRemove)
                 Next
-                ' Directory.Delete without the recursive flag only removes an empty folder, so the
-                ' files are deleted first; a subfolder inside $SystemUpdate makes this throw.
-                IO.Directory.Delete(FilePath & "\$SystemUpdate\")
+                ' The files in subfolders are cleared and deleted too, so that the recursive Delete
+                ' then only has emptied subfolders to take with $SystemUpdate.
+                IO.Directory.Delete(FilePath & "\$SystemUpdate\", True)
                 RemovedFoldersCount = RemovedFoldersCount + 1
             Else
                 ' Subfolders are searched only when the selected folder has no $SystemUpdate
                 ' itself, and only one level deep.
                 For Each Folders As String In IO.Directory.GetDirectories(FilePath)
                     If IO.Directory.Exists(Folders & "\$SystemUpdate\") Then
-                        For Each FilesToRemove As String In IO.Directory.GetFiles(Folders & "\$SystemUpdate\")
+                        For Each FilesToRemove As String In IO.Directory.GetFiles(Folders & "\$SystemUpdate\", "*", IO.SearchOption.AllDirectories)
                             My.Computer.FileSystem.GetFileInfo(FilesToRemove).IsReadOnly = False
                             IO.File.Delete(FilesToRemove)
                         Next
-                        IO.Directory.Delete(Folders & "\$SystemUpdate\")
+                        IO.Directory.Delete(Folders & "\$SystemUpdate\", True)
                         RemovedFoldersCount = RemovedFoldersCount + 1
                     End If
                 Next

@@ -72,6 +72,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub RemoveTakesTheChosenFoldersOwnUpdateFolderOnly()
         Dim own As String = MakeUpdateFolder()
+        IO.Directory.CreateDirectory(IO.Path.Combine(own, "Inner"))
         Dim inGame As String = MakeUpdateFolder("Game")
         MainForm.FilePath = GamesFolder
         Assert.Equal(New String() {"Removed 1 Removed", "1 $SystemUpdate folders removed"}, Remove())
@@ -82,6 +83,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub RemoveTakesTheSubfoldersUpdateFoldersOneLevelDeepAndCountsEachClickFromZero()
         Dim first As String = MakeUpdateFolder("First")
+        IO.Directory.CreateDirectory(IO.Path.Combine(first, "Inner"))
         Dim second As String = MakeUpdateFolder("Second")
         Dim deeper As String = MakeUpdateFolder("Third", "Deeper")
         MainForm.FilePath = GamesFolder
@@ -96,12 +98,6 @@ Public Class Form1Tests
         Dim reply As String() = Remove()
         Assert.Equal("Error", reply(0))
         Assert.StartsWith("An error happened : " & Environment.NewLine, reply(1))
-
-        Dim own As String = MakeUpdateFolder()
-        IO.Directory.CreateDirectory(IO.Path.Combine(own, "Inner"))
-        MainForm.FilePath = GamesFolder
-        Assert.Equal("Error", Remove()(0))
-        Assert.True(IO.Directory.Exists(own))
     End Sub
 
     <Fact>
