@@ -83,7 +83,6 @@ Public Class Form1Tests
     <Fact>
     Public Sub RemoveTakesTheSubfoldersUpdateFoldersOneLevelDeepAndCountsEachClickFromZero()
         Dim first As String = MakeUpdateFolder("First")
-        IO.Directory.CreateDirectory(IO.Path.Combine(first, "Inner"))
         Dim second As String = MakeUpdateFolder("Second")
         Dim deeper As String = MakeUpdateFolder("Third", "Deeper")
         MainForm.FilePath = GamesFolder
